@@ -4,8 +4,6 @@ Partial Public Class graphout
 
     ' Extra stuff for 3d in !
 
-    Private Const SRCCOPY As Int32 = &HCC0020
-
     Public Sub setExtraFrame()
         Dim gtext1 As String
         Dim yoperator As Integer

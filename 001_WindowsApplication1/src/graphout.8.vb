@@ -8,8 +8,6 @@ Imports System.IO.File
 Partial Public Class graphout
     Inherits System.Windows.Forms.Form
 
-    Private ncols As Integer
-    Private nrows As Integer
     Public Structure constraintpoints
         Public i_con_type As Integer
         Public x1 As Single
@@ -21,17 +19,6 @@ Partial Public Class graphout
         Public x As Single
         Public Y As Single
     End Structure
-    Private submodel As Integer
-    Private a(,) As Single
-    Private yext As String
-    Private method As Integer
-    Private minmaxtog As Integer
-    Private value1 As Single
-    Private value2 As Single
-    Private timeunit As Integer
-    Private ycname() As String
-    Private yrname() As String
-    Public yptitle
 
     ''' <summary>
     ''' Reads the graph export into the form's fields and table. Returns True on success and
