@@ -4,11 +4,90 @@ Imports WindowsApplication1
 
 Public Class GraphTests
 
+    ''' <summary>The corner-point table, a row a line, "blue" after the optimum.</summary>
+    Function Table(form As graphout) As String()
+        Return form.Problem.Rows.Cast(Of DataGridViewRow).Select(Function(r) $"{r.Cells(0).Value} {r.Cells(1).Value} {r.Cells(2).Value}" &
+            If(r.Cells(2).Style.ForeColor.ToArgb = Color.Blue.ToArgb, " blue", "")).ToArray()
+    End Function
+
+    ''' <summary>Pixels of the drawn graph, left of the options, that are plainly red.</summary>
+    Function RedPixels(form As graphout) As Integer
+        Application.DoEvents()
+        Dim area = form.RectangleToScreen(New Rectangle(0, form.controlPanel.Bottom, form.Panel1.Left, form.ClientSize.Height - form.controlPanel.Bottom))
+        Using shot As New Bitmap(area.Width, area.Height), g = Graphics.FromImage(shot)
+            g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+            RedPixels = 0
+            For x = 0 To shot.Width - 1
+                For y = 0 To shot.Height - 1
+                    Dim c = shot.GetPixel(x, y)
+                    If c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80 Then RedPixels += 1
+                Next
+            Next
+        End Using
+    End Function
+
     <Fact>
-    Public Sub LoadsTheExportedModel()
+    Public Sub LoadsAndDrawsTheExportedModel()
         Dim form = ShowGraph(File.ReadAllText("example.lin"))
         Assert.Equal({"Max 3X1+5X2", "1X1<=4", "2X2<=12", "3X1+2X2<=18", "none"},
                      {form.option3d10.Text, form.option3d11.Text, form.option3d12.Text, form.option3d13.Text, form.option3d14.Text})
+        Assert.Equal({"0 0 0", "4 0 12", "0 6 30", "4 3 27", "2 6 36 blue"}, Table(form))
+        Assert.True(form.Problem.Visible)
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ModelWithNoFeasiblePointSaysSo()
+        Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,1,2", "1,1,3,5"))
+        Assert.Equal("No feasible solution", form.Label2.Text)
+        Assert.Empty(Table(form))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnboundedMaximumSaysSo()
+        Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,3,2", "1,0,3,1"))
+        Assert.Equal("Unbounded", form.Label2.Text)
+        Assert.False(form.Problem.Visible)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MinimizePicksTheSmallestZ()
+        Dim form = ShowGraph(Lin("Minimize", "2,3", "1,1,3,4", "1,0,1,3", "0,1,1,5"))
+        Assert.Equal("Min 2X1+3X2", form.option3d10.Text)
+        Assert.Equal({"3 1 9 blue"}, Table(form).Where(Function(r) r.EndsWith("blue")))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAnOptionHighlightsItsRow()
+        Dim form = ShowGraph(File.ReadAllText("example.lin"))
+        Assert.Equal(0, RedPixels(form))
+        form.option3d13.PerformClick()
+        Assert.True(RedPixels(form) > 100)
+        form.option3d14.PerformClick()
+        Assert.Equal(0, RedPixels(form))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ZoomAndRedrawRebuildTheTable()
+        Dim form = ShowGraph(File.ReadAllText("example.lin"))
+        form.Problem.Rows.Clear()
+        form.grZoom.Value = 110
+        Assert.Equal(5, form.Problem.RowCount)
+        form.Problem.Rows.Clear()
+        form.Button1.PerformClick()
+        Assert.Equal(5, form.Problem.RowCount)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingDeletesTheModelFile()
+        Dim form = ShowGraph(File.ReadAllText("example.lin"))
+        Assert.True(File.Exists(FileName()))
+        form.Close()
+        Assert.False(File.Exists(FileName()))
     End Sub
 End Class

@@ -129,10 +129,10 @@ exitThis:
 
         ReDim holder(Number - 1)
 
-        ' jalmetec is 1-based and the fill array is 0-based.
+        ' howard is 1-based and the fill array is 0-based.
         For count = 1 To Number
-            holder(count - 1).X = jalmetec(count).x * lPmult
-            holder(count - 1).Y = jalmetec(count).Y * lPmult
+            holder(count - 1).X = howard(count).x * lPmult
+            holder(count - 1).Y = howard(count).Y * lPmult
         Next count
 
         Dim brush As New Drawing.SolidBrush(Drawing.Color.Aqua)

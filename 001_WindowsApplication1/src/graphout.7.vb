@@ -278,7 +278,7 @@ gh:
     ''' Only one item is highlighted at a time. d holds the row drawn last (0 when none), and it is
     ''' redrawn in the normal answer colour before the new one is drawn in red (&amp;HFF).
     ''' </summary>
-    Private Sub option3d10_Click(sender As Object, e As EventArgs) Handles option3d12.Click, option3d11.Click, option3d10.Click
+    Private Sub option3d10_Click(sender As Object, e As EventArgs) Handles option3d12.Click, option3d11.Click, option3d10.Click, option3d13.Click, option3d14.Click, option3d15.Click, option3d16.Click, option3d17.Click, option3d18.Click, option3d19.Click, option3d110.Click
         ' goal constraint selected
         ' see which constraint selected for goal programming extra frame visibles
         If d > 0 Then
