@@ -12,18 +12,8 @@ Public Class GraphTests
 
     ''' <summary>Pixels of the drawn graph, left of the options, that are plainly red.</summary>
     Function RedPixels(form As graphout) As Integer
-        Application.DoEvents()
-        Dim area = form.RectangleToScreen(New Rectangle(0, form.controlPanel.Bottom, form.Panel1.Left, form.ClientSize.Height - form.controlPanel.Bottom))
-        Using shot As New Bitmap(area.Width, area.Height), g = Graphics.FromImage(shot)
-            g.CopyFromScreen(area.Location, Point.Empty, area.Size)
-            RedPixels = 0
-            For x = 0 To shot.Width - 1
-                For y = 0 To shot.Height - 1
-                    Dim c = shot.GetPixel(x, y)
-                    If c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80 Then RedPixels += 1
-                Next
-            Next
-        End Using
+        Dim graph As New Rectangle(0, form.controlPanel.Bottom, form.Panel1.Left, form.ClientSize.Height - form.controlPanel.Bottom)
+        Return Pixels.Count(form, graph, Function(c) c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80)
     End Function
 
     <Fact>

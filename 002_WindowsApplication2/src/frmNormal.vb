@@ -222,7 +222,7 @@ Public Class frmNormal
             ElseIf Index = 3 Then
                 If command13.Text = "&Table" Then
                     command13.Text = "&Data Entry"
-                    command10.Text = "Compute"
+                    command10.Text = "&Compute"
                     nTable32.RowCount = 40
                     nTable32.ColumnCount = 11
                     nTable32.Dock = DockStyle.Fill
@@ -397,7 +397,7 @@ Public Class frmNormal
 
         command14.Enabled = True
     End Sub
-    Private Sub picture1height()
+    Private Sub picture1height() Handles Me.Paint
         Dim ht As Integer
         If Me.WindowState <> FormWindowState.Minimized Then
             ht = Me.Height - instruction_panel.Top - instruction_panel.Height
