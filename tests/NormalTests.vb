@@ -3,7 +3,7 @@ Imports WindowsApplication2
 
 Public Class NormalTests
 
-    Function ShowNormal() As frmNormal
+    Shared Function ShowNormal() As frmNormal
         Dim form As New frmNormal
         form.Show()
         Application.DoEvents()
