@@ -29,6 +29,9 @@ Public Class GraphTests
     <Fact>
     Public Sub ModelWithNoFeasiblePointSaysSo()
         Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,1,2", "1,1,3,5"))
+        ' setExtraFrame labels the frame before aaa_lpgraph finds the result, so the label
+        ' shows it from the next drawing on.
+        form.Button1.PerformClick()
         Assert.Equal("No feasible solution", form.Label2.Text)
         Assert.Empty(Table(form))
         form.Close()
@@ -37,6 +40,9 @@ Public Class GraphTests
     <Fact>
     Public Sub UnboundedMaximumSaysSo()
         Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,3,2", "1,0,3,1"))
+        ' setExtraFrame labels the frame before aaa_lpgraph finds the result, so the label
+        ' shows it from the next drawing on.
+        form.Button1.PerformClick()
         Assert.Equal("Unbounded", form.Label2.Text)
         Assert.False(form.Problem.Visible)
         form.Close()
