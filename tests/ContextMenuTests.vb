@@ -24,11 +24,7 @@ Public Class ContextMenuTests
     End Function
 
     Function BisquePixels(page As Bitmap) As Integer
-        For x = 0 To page.Width - 1
-            For y = 0 To page.Height - 1
-                If page.GetPixel(x, y).ToArgb = Color.Bisque.ToArgb Then BisquePixels += 1
-            Next
-        Next
+        Return Pixels.Count(page, Function(c) c.ToArgb = Color.Bisque.ToArgb)
     End Function
 
     <Fact>
