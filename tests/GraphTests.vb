@@ -64,6 +64,13 @@ Public Class GraphTests
         Assert.True(RedPixels(form) > 100)
         form.option3d14.PerformClick()
         Assert.Equal(0, RedPixels(form))
+        ' The objective's option draws its isoprofit line; a second click clears and draws it again.
+        form.option3d10.PerformClick()
+        Assert.True(RedPixels(form) > 100)
+        form.option3d10.PerformClick()
+        Assert.True(RedPixels(form) > 100)
+        form.option3d14.PerformClick()
+        Assert.Equal(0, RedPixels(form))
         form.Close()
     End Sub
 
