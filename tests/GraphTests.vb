@@ -16,6 +16,15 @@ Public Class GraphTests
         Return Pixels.Count(form, graph, Function(c) c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80)
     End Function
 
+    ''' <summary>
+    ''' The result label after Redraw Graph. setExtraFrame labels the frame before aaa_lpgraph finds
+    ''' the result, so the label shows it from the next drawing on.
+    ''' </summary>
+    Function LabelAfterRedraw(form As graphout) As String
+        form.Button1.PerformClick()
+        Return form.Label2.Text
+    End Function
+
     <Fact>
     Public Sub LoadsAndDrawsTheExportedModel()
         Dim form = ShowGraph(File.ReadAllText("example.lin"))
@@ -29,10 +38,7 @@ Public Class GraphTests
     <Fact>
     Public Sub ModelWithNoFeasiblePointSaysSo()
         Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,1,2", "1,1,3,5"))
-        ' setExtraFrame labels the frame before aaa_lpgraph finds the result, so the label
-        ' shows it from the next drawing on.
-        form.Button1.PerformClick()
-        Assert.Equal("No feasible solution", form.Label2.Text)
+        Assert.Equal("No feasible solution", LabelAfterRedraw(form))
         Assert.Empty(Table(form))
         form.Close()
     End Sub
@@ -40,10 +46,7 @@ Public Class GraphTests
     <Fact>
     Public Sub UnboundedMaximumSaysSo()
         Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,3,2", "1,0,3,1"))
-        ' setExtraFrame labels the frame before aaa_lpgraph finds the result, so the label
-        ' shows it from the next drawing on.
-        form.Button1.PerformClick()
-        Assert.Equal("Unbounded", form.Label2.Text)
+        Assert.Equal("Unbounded", LabelAfterRedraw(form))
         Assert.False(form.Problem.Visible)
         form.Close()
     End Sub
