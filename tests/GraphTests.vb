@@ -25,6 +25,16 @@ Public Class GraphTests
         Return form.Label2.Text
     End Function
 
+    ''' <summary>
+    ''' Dark pixels of the title line, between two fractions of the plot's width, which graphout takes
+    ''' as the window's width less the options panel.
+    ''' </summary>
+    Function TitlePixels(form As graphout, from As Double, [to] As Double) As Integer
+        Dim width = form.Width - form.Panel1.Width
+        Dim band As New Rectangle(CInt(width * from), form.controlPanel.Bottom, CInt(width * ([to] - from)), 25)
+        Return Pixels.Count(form, band, Function(c) c.R < 80 AndAlso c.G < 80 AndAlso c.B < 80)
+    End Function
+
     <Fact>
     Public Sub LoadsAndDrawsTheExportedModel()
         Dim form = ShowGraph(File.ReadAllText("example.lin"))
@@ -32,6 +42,8 @@ Public Class GraphTests
                      {form.option3d10.Text, form.option3d11.Text, form.option3d12.Text, form.option3d13.Text, form.option3d14.Text})
         Assert.Equal({"0 0 0", "4 0 12", "0 6 30", "4 3 27", "2 6 36 blue"}, Table(form))
         Assert.True(form.Problem.Visible)
+        ' A teal circle marks the optimum.
+        Assert.True(Pixels.Count(form, form.ClientRectangle, Function(c) c.ToArgb = Color.Teal.ToArgb) > 20)
         form.Close()
     End Sub
 
@@ -40,6 +52,13 @@ Public Class GraphTests
         Dim form = ShowGraph(Lin("Maximize", "3,5", "1,1,1,2", "1,1,3,5"))
         Assert.Equal("No feasible solution", LabelAfterRedraw(form))
         Assert.Empty(Table(form))
+        ' The title is centred over the plot wherever the window stands, and shrinks to fit a narrow one.
+        For Each bounds In {New Rectangle(300, 0, form.Width, form.Height), New Rectangle(0, 0, 340, form.Height)}
+            form.Bounds = bounds
+            form.Button1.PerformClick()
+            Assert.Equal(0, TitlePixels(form, 0, 0.04))
+            Assert.InRange(TitlePixels(form, 0, 0.5) / TitlePixels(form, 0.5, 1), 0.6, 1.6)
+        Next
         form.Close()
     End Sub
 

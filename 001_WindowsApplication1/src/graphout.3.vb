@@ -57,9 +57,8 @@ Partial Public Class graphout
         yymax = yymax * lPmult
         drawaxes(xname, yname, blank, 0)
         numFeasible = 0 ' initial number of feasible points found so far to define the polygon
-        ' Sizes the corner buffer as a triangular count of nEnd plus spare rows. nEnd is set from
-        ' nrows only later, so this uses whatever value it held before.
-        temp = (nEnd + 2) * (nEnd + 1) / 2 '- up to 3 decision variables, no more than 3 constraints in the optimal basis.
+        ' Sizes the corner buffer as a triangular count of the constraint rows plus spare rows.
+        temp = (nrows + 2) * (nrows + 1) / 2 '- up to 3 decision variables, no more than 3 constraints in the optimal basis.
         ReDim cornersXY(temp + 10, 3)
         ReDim corner(nrows + 2)
         corner(0).x1 = 0 : corner(0).y1 = 0 ' x=0 and y=0 lines
@@ -359,7 +358,7 @@ skipcorner:
                 xxxx(2) = xxxx(2) / lPmult
             End If
             hDrawStyle(&H0)
-        Else
+        End If
             If (Not (sol_unbounded) And Not (sol_notfeasible)) Then
                 hDrawStyle(2)
                 ForeColor = graphForeGround
@@ -388,6 +387,9 @@ skipcorner:
                 hCircle(xxxx(1), xxxx(2), xxmax / 30)
                 xxxx(1) = xxxx(1) / lPmult
                 xxxx(2) = xxxx(2) / lPmult
+                ' Measured with the plot's scaling removed: where the x and y scales differ widely,
+                ' measuring under it makes Mono's text engine fail for the rest of the run.
+                unscaleMe()
                 xylt = hTextHeight("A")
                 If minmaxtog = 2 Then xylt = -xylt
                 x4 = Format(xxxx(1), frmt_f5_2) & ", " & Format(xxxx(2), frmt_f5_2)
@@ -426,6 +428,5 @@ skipcorner:
             'reset back to original colors.
             hforecolor(graph_forecolor)
             Problem.Refresh()
-        End If
     End Sub
 End Class

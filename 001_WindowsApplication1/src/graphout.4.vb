@@ -138,6 +138,7 @@ exitThis:
         Dim brush As New Drawing.SolidBrush(Drawing.Color.Aqua)
 
         gr.FillPolygon(brush, holder)
+        brush.Dispose()
 
     End Sub
 
@@ -254,6 +255,7 @@ exitThis:
 
         oldStyle = currentPen.DashStyle
 
+        currentPen.Dispose()
         currentPen = Nothing
         ' c is an OLE colour. Pen and brush both take it, so lines and text match.
         rgbCol = System.Drawing.ColorTranslator.FromOle(c)
@@ -262,6 +264,7 @@ exitThis:
         ' kept.
         currentPen = New System.Drawing.Pen(System.Drawing.Color.Black)
 
+        currentBrush.Dispose()
         currentBrush = Drawing.Brushes.Black 'system.drawing.solidbrush
         currentBrush = New Drawing.SolidBrush(System.Drawing.Color.Black)
 
@@ -279,6 +282,7 @@ exitThis:
 
         oldcolor = currentPen.Color
         oldwidth = currentPen.Width
+        currentPen.Dispose()
         currentPen = New System.Drawing.Pen(Color.Green)
         currentPen.Width = 1
 
@@ -299,6 +303,7 @@ exitThis:
         Dim hpen As System.Drawing.Pen
 
         oldcolor = currentPen.Color
+        currentPen.Dispose()
         ' The colour is kept and the dash style goes back to solid.
         currentPen = New System.Drawing.Pen(Color.Black, iSize)
         currentPen.Color = oldcolor

@@ -83,7 +83,7 @@ Partial Public Class graphout
                 Loop
 
                 hforecolor(graph_forecolor)
-                hFontSizeSET(currentFontsize * 1.5)
+                hFontSizeSET(currentFontsize * fontMult)
                 tHeight = hTextwidth(mystr)
                 ' Text wider than the plot starts at the left edge instead of being centred.
                 If tHeight > (gxmax - gxmin) / gReScaleFactorx Then
@@ -92,7 +92,7 @@ Partial Public Class graphout
                     currentPoint.X = gxmin + (gxmax - gxmin) / 2 - tHeight / 2
 
                 Else
-                    currentPoint.X = (Me.Left + MeWidth / 2) - tHeight / 2
+                    currentPoint.X = MeWidth / 2 - tHeight / 2
                 End If
 
                 ' Horizontal position follows the zoom percent, e.g. 300 at zoom 50 becomes 150.
@@ -125,7 +125,7 @@ Partial Public Class graphout
                     currentPoint.X = gxmin + (gxmax - gxmin) / 2 - tHeight / 2
 
                 Else
-                    currentPoint.X = (Me.Left + MeWidth / 2) - tHeight / 2
+                    currentPoint.X = MeWidth / 2 - tHeight / 2
                 End If
 
                 currentPoint.X = currentPoint.X * Convert.ToSingle(grZoom.Value) / 100
@@ -149,8 +149,8 @@ Partial Public Class graphout
             Case 3
                 currentFontsize = hFontSize()
                 hFontSizeSET(currentFontsize * 1.2)
-                ' k is half the x span, not its midpoint: 2..10 gives 4.
-                k = (xxmax - xxmin) / 2
+                ' k is the midpoint of the x range: 2..10 gives 6.
+                k = (xxmax + xxmin) / 2
                 hCurrentX(k)
                 currentPoint.X -= tHeight / 2
                 hCurrentY(Y)
@@ -179,6 +179,7 @@ Partial Public Class graphout
 
     Private Sub hFontSizeSET(ByVal Value)
         ' Each size change makes a new regular Arial font, so any earlier style is dropped.
+        currentFont.Dispose()
         currentFont = New Font("Arial", Value, FontStyle.Regular)
     End Sub
 
@@ -313,10 +314,12 @@ Partial Public Class graphout
         If Not scaled Then scaleMe()
         If yext = "LEA" Then 'line end altered
             gr.DrawLine(newPen, x1, y1, x2, y2)
+            newPen.Dispose()
             Exit Sub
         End If
 
         gr.DrawLine(newPen, x1, y1, x2, y2)
+        newPen.Dispose()
 
     End Sub
 

@@ -43,10 +43,12 @@ Partial Public Class graphout
             ' Fill first so the outline is drawn over the hatch.
             gr.FillRectangle(myBrush, myRectangle)
             gr.DrawRectangle(pen1, myRectangle)
+            myBrush.Dispose()
         Else
             myRectangle = New Rectangle(x1, y1, x2 - x1, Math.Abs(y2 - y1))
             gr.DrawRectangle(pen1, myRectangle)
         End If
+        pen1.Dispose()
 
     End Sub
     Public Sub hfillcolor(c)
@@ -68,6 +70,7 @@ Partial Public Class graphout
         If gradius = 0 Then gradius = 1
 
         gr.DrawEllipse(pen1, gx - gradius, gy - gradius, 2 * gradius, 2 * gradius)
+        pen1.Dispose()
 
 
     End Sub
@@ -119,8 +122,8 @@ Partial Public Class graphout
                 If yymin < 0 Then
                     For i = 1 To -yymin / scale
                         yy = -i * scale
-                        print_on_axis(0, 0, yy, Format(yy, ""))
-                        hline(0, -yy, xx, -yy)
+                        print_on_axis(0, 0, yy, Format(yy / graphScale, ""))
+                        hline(0, yy, xx, yy)
                     Next
                 End If
             Case 2

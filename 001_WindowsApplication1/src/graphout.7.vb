@@ -17,7 +17,6 @@ Partial Public Class graphout
         signs(2) = "="
         signs(3) = ">="
 
-        yext = "LIN"
         Panel1.Visible = False
 
         frameLearn.Visible = False
@@ -201,13 +200,16 @@ Partial Public Class graphout
 
         setExtraFrame()
 
+        currentFont.Dispose()
         currentFont = New Font(graphFontName, 8.25!, FontStyle.Regular)
 
+        currentPen.Dispose()
         currentPen = New System.Drawing.Pen(System.Drawing.Brushes.Black)
 
         grSubtitle = ""
         ' While printing, the window's Graphics is neither recreated nor cleared.
         If Not grprintnow Then
+            gr.Dispose()
             gr = Nothing
             gr = Me.CreateGraphics
 
@@ -378,6 +380,8 @@ gh:
         ' Both device contexts must be released before either Graphics is used again.
         _g.ReleaseHdc(_dc2)
         _gImage.ReleaseHdc(_dc1)
+        _g.Dispose()
+        _gImage.Dispose()
         Return _image
     End Function
 
@@ -399,15 +403,15 @@ gh:
 
     ''' <summary>
     ''' The form image is centred on the paper. PaperSize is in hundredths of an inch, e.g. width
-    ''' 850 and form width 600 give a left margin of 125. When the image is larger than the paper
+    ''' 850 and image width 600 give a left margin of 125. When the image is larger than the paper
     ''' the margin is 0.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim bm As Bitmap = GetFormImage()
         Dim _paperHeight As Integer
         Dim _paperWidth As Integer
-        Dim _bmHeight As Integer = Me.Height
-        Dim _bmWidth As Integer = Me.Width
+        Dim _bmHeight As Integer = bm.Height
+        Dim _bmWidth As Integer = bm.Width
         Dim _marginTop As Integer
         Dim _marginLeft As Integer
         With PrintDocument1.DefaultPageSettings.PaperSize

@@ -222,9 +222,8 @@ problem:
 
     Private Sub graphout_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Dim fileName = "C:\Users\" & Environ("Username") + "\" + "Desktop\ExcelOMQMv5Graph.lin"
-        ' The export is removed each time the window closes. If the file is already gone, this
-        ' call throws.
-        My.Computer.FileSystem.DeleteFile(fileName)
+        ' The export is removed each time the window closes, unless it is already gone.
+        If File.Exists(fileName) Then My.Computer.FileSystem.DeleteFile(fileName)
     End Sub
 
 End Class
