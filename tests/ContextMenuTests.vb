@@ -23,8 +23,25 @@ Public Class ContextMenuTests
         Return controller.GetPreviewPageInfo().Select(Function(p) p.Image).ToArray()
     End Function
 
-    Function BisquePixels(page As Bitmap) As Integer
-        Return Pixels.Count(page, Function(c) c.ToArgb = Color.Bisque.ToArgb)
+    ''' <summary>
+    ''' Clicks Print Image and, while its preview covers the window, prints the pages again, as its
+    ''' print button would, then closes the preview.
+    ''' </summary>
+    Function PrintImagePages(item As ToolStripItem, document As PrintDocument) As Image()
+        Dim pages As Image() = Nothing
+        Dim timer As New Timer With {.Interval = 500}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   pages = PreviewPages(document)
+                                   Application.OpenForms.OfType(Of PrintPreviewDialog).Single().Close()
+                               End Sub
+        timer.Start()
+        item.PerformClick()
+        Return pages
+    End Function
+
+    Function PixelsOf(page As Bitmap, color As Color) As Integer
+        Return Pixels.Count(page, Function(c) c.ToArgb = color.ToArgb)
     End Function
 
     <Fact>
@@ -41,14 +58,17 @@ Public Class ContextMenuTests
     <Fact>
     Public Sub PrintImagePrintsOnePageWithTheWindow()
         Dim graph = ShowGraph(File.ReadAllText("example.lin"))
-        Dim pages = PreviewPages(graph.PrintDocument1)
+        Dim pages = PrintImagePages(graph.PrintImageToolStripMenuItem, graph.PrintDocument1)
         Assert.Single(pages)
-        Assert.True(BisquePixels(pages(0)) > 100000)
+        Assert.True(PixelsOf(pages(0), Color.Bisque) > 100000)
+        ' The shaded region, drawn on the window before the preview covered it.
+        Assert.True(PixelsOf(pages(0), Color.Aqua) > 10000)
         graph.Close()
         Dim normal = NormalTests.ShowNormal()
         normal.command10.PerformClick()
-        pages = PreviewPages(normal.PrintDocument1)
+        pages = PrintImagePages(normal.PrintTSM, normal.PrintDocument1)
         Assert.Single(pages)
-        Assert.True(BisquePixels(pages(0)) > 100000)
+        Assert.True(PixelsOf(pages(0), Color.Bisque) > 100000)
+        Assert.True(PixelsOf(pages(0), Color.FromArgb(153, 255, 153)) > 1000)
     End Sub
 End Class

@@ -84,6 +84,7 @@ Public Class NormalTests
         Assert.Equal(0.975F, form.nTable32.Item(7, 19).Value)
         form.command13.PerformClick()
         Assert.True(form.PanelParameters.Visible)
+        Assert.False(form.nTable32.Visible)
         Assert.Equal("&Table", form.command13.Text)
     End Sub
 

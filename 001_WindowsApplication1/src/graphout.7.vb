@@ -394,6 +394,8 @@ gh:
     End Sub
 
     Public Sub printGraph()
+        ' The form is captured before the preview opens and covers it.
+        printBitmap = GetFormImage()
         Dim objForm As New PrintPreviewDialog
         objForm.Width = 900
         objForm.Height = 700
@@ -407,7 +409,7 @@ gh:
     ''' the margin is 0.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim bm As Bitmap = GetFormImage()
+        Dim bm As Bitmap = printBitmap
         Dim _paperHeight As Integer
         Dim _paperWidth As Integer
         Dim _bmHeight As Integer = bm.Height

@@ -204,6 +204,7 @@ Partial Public Class graphout
     Dim grOldWindowstate As Integer
 
     Dim grSubtitle As String
+    Dim printBitmap As Bitmap
 
     Dim cInteger As Integer
     Dim sqc_n As Long

@@ -29,6 +29,7 @@ Public Class frmNormal
     Dim gScaleFactorx, gScaleFactorY, gReScaleFactorx, gReScalefactorY As Object
     Dim scaled As Boolean
     Dim grSubtitle As String
+    Dim printBitmap As Bitmap
     Public appPath As String
     ''' <summary>
     ''' Both arrays run from 0 to 8000 with index 4000 + 1000*z. NormalHgt2 holds exp(-z^2/2), which
@@ -94,6 +95,7 @@ Public Class frmNormal
             scaleMe()
         End If
         gr.DrawLine(newLine, x1, y1, x2, y2)
+        newLine.Dispose()
     End Sub
     Private Sub scaleMe()
         If scaled = False Then
@@ -149,9 +151,11 @@ Public Class frmNormal
     Private Sub hforecolor(ByVal c As Long)
         Dim newColor As Drawing.Color
         Dim tempDashStyle As Object = currentPen.DashStyle
+        currentPen.Dispose()
         currentPen = Nothing
         newColor = ColorTranslator.FromOle(c)
         currentPen = New Pen(Color.Black)
+        currentBrush.Dispose()
         currentBrush = Brushes.Black
         currentBrush = New SolidBrush(Color.Black)
         currentPen.Color = newColor
@@ -182,11 +186,12 @@ Public Class frmNormal
         Dim oCommand As Double = Val(rightx(sender.name, 1))
         Call Command1(oCommand)
         ssColumnBackColor(nTable32, 0, RGB(224, 224, 224))
-        ' This runs after Command1, so it decides the table's final visibility for every button.
+        ' This runs after Command1, so it decides the table's final visibility for every button:
+        ' only Table shows it, and only when it has switched to the table.
         nTable32.Visible = False
         Select Case LCase(sender.name)
             Case "command13"
-                nTable32.Visible = True
+                nTable32.Visible = (command13.Text = "&Data Entry")
         End Select
 
     End Sub
@@ -704,6 +709,7 @@ Public Class frmNormal
         ' A new Graphics starts with no transform, so scaled has to be False here or scaleMe would
         ' skip applying it. Every earlier run of this method ends with hPrint, which leaves scaled
         ' False.
+        gr.Dispose()
         gr = Nothing
         gr = Me.CreateGraphics()
         gr.Clear(Drawing.Color.Bisque)
@@ -775,7 +781,7 @@ Public Class frmNormal
             currentPoint.X = currentPoint.X - TXTW / 2
             hPrint(S)
             S = prob_left
-            hCurrentY(NormalHgt2(4000 + zl * 1000))
+            hCurrentY(100 * NormalHgt2(4000 + zl * 1000))
             currentPoint.Y = currentPoint.Y - 3 * txth
             TXTW = hTextwidth(S)
 
@@ -796,7 +802,7 @@ Public Class frmNormal
             currentPoint.X = currentPoint.X - TXTW / 2
             hPrint(S)
             S = prob_right
-            hCurrentY(NormalHgt2(4000 + zr * 1000))
+            hCurrentY(100 * NormalHgt2(4000 + zr * 1000))
             currentPoint.Y = currentPoint.Y - 3 * txth
             TXTW = hTextwidth(S)
             hCurrentX(zr * graphScale)
@@ -873,6 +879,7 @@ Public Class frmNormal
     Private Sub hDrawStyle(ByVal index)
         Dim cColor As Object = currentPen.Color
         Dim cWidth As Object = currentPen.Width
+        currentPen.Dispose()
         currentPen = New Pen(Color.Green)
         currentPen.Width = 1
         currentPen.Color = cColor
@@ -1019,6 +1026,7 @@ Public Class frmNormal
             newfilename = Me.SaveFileDialog1.FileName
             formImage.Save(newfilename, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
+        formImage.Dispose()
     End Sub
 
 
@@ -1042,6 +1050,8 @@ Public Class frmNormal
             Me.ClientSize.Height, hdcScreen, 0, 0, SRCCOPY)
         graphicsFromForm.ReleaseHdc(hdcScreen)
         bitmapGraphics.ReleaseHdc(hdcBitmap)
+        graphicsFromForm.Dispose()
+        bitmapGraphics.Dispose()
         Return formBitmap
     End Function
 
@@ -1052,6 +1062,8 @@ Public Class frmNormal
     End Sub
 
     Private Sub PrintImageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintTSM.Click
+        ' The form is captured before the preview opens and covers it.
+        printBitmap = Me.GetFormImage()
         Dim PrePrev As New PrintPreviewDialog 'use a preview dialog
         PrePrev.Width = 900
         PrePrev.Height = 700
@@ -1060,13 +1072,13 @@ Public Class frmNormal
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim bmp As Bitmap = Me.GetFormImage()
+        Dim bmp As Bitmap = printBitmap
         Dim x As Integer
         Dim y As Integer
-        Dim iWidth As Integer = Me.Width
-        Dim iHeight As Integer = Me.Height
+        Dim iWidth As Integer = bmp.Width
+        Dim iHeight As Integer = bmp.Height
         ' PaperSize is in hundredths of an inch, and the page Graphics uses the same unit by
-        ' default. The form's pixel size is printed as that many hundredths and centered: 600 wide
+        ' default. The image's pixel size is printed as that many hundredths and centered: 600 wide
         ' on 850 paper gives x = 125.
         With PrintDocument1.DefaultPageSettings.PaperSize
             If iWidth < .Width Then
