@@ -4,7 +4,7 @@
 # file name in the current directory), then starts the grapher.
 # Usage: bash stubs/graph.sh [model.lin]   (default: stubs/example.lin)
 here=$(cd "$(dirname "$0")" && pwd)
-src="$here/../001_WindowsApplication1/src"
+src="$here/../WindowsApplication1"
 export Username=${Username:-$(id -un)}
 name=$(sed -n 's/.*"\(Desktop\\[^"]*\.lin\)".*/\1/p' "$src/graphout.8.vb" | head -n 1)
 cp "${1:-$here/example.lin}" "C:\\Users\\$Username\\$name" || exit 1
