@@ -10,7 +10,7 @@ Module Model
 
     Function FileName() As String
         Environment.SetEnvironmentVariable("Username", "tester")
-        Dim code = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "graphout.8.vb"))
+        Dim code = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "graphout.ModelFile.vb"))
         Return "C:\Users\tester\" & Regex.Match(code, "Desktop\\[^""]*\.lin").Value
     End Function
 
