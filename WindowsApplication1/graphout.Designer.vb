@@ -475,7 +475,7 @@ Partial Class graphout
         '
         Me.Problem.AllowUserToAddRows = False
         Me.Problem.AllowUserToDeleteRows = False
-        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(WindowsApplication1.graphout.RED, Byte), Integer), CType(CType(WindowsApplication1.graphout.RED, Byte), Integer))
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Problem.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.Problem.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.Problem.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Raised

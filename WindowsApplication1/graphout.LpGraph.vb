@@ -309,9 +309,8 @@ skipcorner:
                             End If
                         Next i
                     End If
-                    ' One grid row per distinct corner, with three columns x, y and Z. 16777215 is
-                    ' white.
-                    grNum = j : ssCreate(Problem, j, 3) : ssColumnBackColor(Problem, 0, 16777215&)
+                    ' One grid row per distinct corner, with three columns x, y and Z.
+                    grNum = j : ssCreate(Problem, j, 3) : ssColumnBackColor(Problem, 0, WHITE)
                     If Not sol_unbounded Then Problem.Visible = True
                     For m = 0 To 2
                         Problem.Columns(m).width = Problem.Width / 3
@@ -324,7 +323,7 @@ skipcorner:
                         Z = howard(i).x * a(0, 1) + howard(i).y * a(0, 2)
                         For m = 0 To 2
                             ssRowCellBackColor(Problem, rowcnt, m, Color.White)
-                            ssRowCellForeColor(Problem, rowcnt, m, &H0&)
+                            ssRowCellForeColor(Problem, rowcnt, m, BLACK)
                         Next m
                         Problem(0, rowcnt).Value = howard(i).x
                         Problem(1, rowcnt).Value = howard(i).y
@@ -333,7 +332,7 @@ skipcorner:
                         ' show.
                         If Z = big_minmax Then
                             For m = 0 To 2
-                                ssRowCellForeColor(Problem, rowcnt, m, RGB(0, 0, RED))
+                                ssRowCellForeColor(Problem, rowcnt, m, solClranswer)
                             Next m
                         End If
 
@@ -357,7 +356,7 @@ skipcorner:
                 xxxx(1) = xxxx(1) / lPmult
                 xxxx(2) = xxxx(2) / lPmult
             End If
-            hDrawStyle(&H0)
+            hDrawStyle(0)
         End If
             If (Not (sol_unbounded) And Not (sol_notfeasible)) Then
                 hDrawStyle(2)
@@ -404,7 +403,7 @@ skipcorner:
             ys = ys + 2 * yqty
             ' Legend lines run from 5% right of the data extent to 5% short of the plot edge.
             mrg = 0.05 : r1 = 1 + mrg : r2 = 1 - mrg
-            hDrawStyle(&H0)
+            hDrawStyle(0)
             hline(xxmax * r1, ys, gxmax * r2 * grZoom.Value / 100, ys)
             hforecolor(solClranswer2)
             ys = gymax * 0.33 * grZoom.Value / 100

@@ -218,8 +218,8 @@ Partial Public Class graphout
 
             gr.Clear(graphBackground)
             hforecolor(graph_forecolor)
-            ' A background code of 0 switches the foreground to &HFFFFFF.
-            If graph_backcolor = 0 Then hforecolor(&HFFFFFF)
+            ' A black background switches the foreground to white.
+            If graph_backcolor = BLACK Then hforecolor(WHITE)
         End If
 
         setTabs()
@@ -278,7 +278,7 @@ gh:
 
     ''' <summary>
     ''' Only one item is highlighted at a time. d holds the row drawn last (0 when none), and it is
-    ''' redrawn in the normal answer colour before the new one is drawn in red (&amp;HFF).
+    ''' redrawn in the normal answer colour before the new one is drawn in red.
     ''' </summary>
     Private Sub option3d10_Click(sender As Object, e As EventArgs) Handles option3d12.Click, option3d11.Click, option3d10.Click, option3d13.Click, option3d14.Click, option3d15.Click, option3d16.Click, option3d17.Click, option3d18.Click, option3d19.Click, option3d110.Click
         ' goal constraint selected
@@ -301,7 +301,7 @@ gh:
                 lplabelconstraint(d)
             End If
         End If
-        hforecolor(&HFF)
+        hforecolor(RED)
         d = 0
 
         ' Tag 0 is the objective and maps to nrows + 1. The "none" option's tag, nrows + 1, maps
