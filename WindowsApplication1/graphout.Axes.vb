@@ -3,12 +3,9 @@ Partial Public Class graphout
 
     Private Sub print_on_axis(ByVal paxis_type As Integer, ByVal x As Single, ByVal Y As Single, ByVal mystr As String)
         Dim find_fit As Object
-        Dim hd As Object, wd As Object, tHeight As Object, currentFontsize As Object, currentforecolor As Object, fmtStr As String, k As Object
-        Dim newText As Object, oldText As Object, Yhackbecauseofmylack As Object
+        Dim wd As Object, tHeight As Object, currentFontsize As Object, k As Object
         Dim mySize As Object
-        Dim xWd As Object
         Dim fontMult As Object
-        Dim tmpPoint As PointF
         Dim findSize As Single
         ' The transform is reset first, so text is measured and placed in untransformed units
         ' rather than model units.
@@ -67,7 +64,6 @@ Partial Public Class graphout
                 End If
             Case 1
                 currentFontsize = hFontSize()
-                currentforecolor = currentPen.Color
                 fontMult = 1.5
                 hFontSizeSET(currentFontsize * fontMult)
                 tHeight = hTextwidth(mystr)

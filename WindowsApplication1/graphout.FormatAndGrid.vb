@@ -1,7 +1,5 @@
-Imports System.Windows.Forms
 Imports VB = Microsoft.VisualBasic
 Imports System.Drawing.Printing
-Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Math
 
@@ -124,7 +122,6 @@ Partial Public Class graphout
 
         End Try
 
-        iStartEdit = False
         DGV.RowCount = nRows
         'Central form level-subtitles are rows
 

@@ -114,18 +114,7 @@ exitThis:
         Dim holder(Number) As PointF
         scaleMe()
 
-        Dim topStr, WidthStr, HeightStr As Object
-        Dim leftStr As Single
-        Dim MyWidth As Object
-        Dim MyHeight As Object
-
         If grprintnow = True Then Exit Sub  'changed 1-OCT-2001
-        leftStr = Me.Left
-        WidthStr = Me.Width
-        topStr = Me.Top
-        HeightStr = Me.Height
-        MyWidth = Me.Width
-        MyHeight = Me.Height
 
         ReDim holder(Number - 1)
 
@@ -211,7 +200,6 @@ exitThis:
     Private Sub hCurrentX(ByVal value)
 
         If scaled = True Then unscaleMe()
-        currentPoint.X = ((value) - gxmin) / gReScaleFactorx
         ' With gxmin 0, gxmax 10 and MeWidth 500, a value of 4 maps to pixel 200.
         currentPoint.X = (MeWidth * ((value) - gxmin)) / (gxmax - gxmin)
 
@@ -225,38 +213,22 @@ exitThis:
     End Sub
 
     Private Function hTextHeight(ByVal s As String) As Object
-
-        Dim strHeight As Object  'returns height of current font in current units
-
+        'returns height of current font in current units
         StringSize = gr.MeasureString(s, currentFont)
-        strHeight = StringSize.Height
-
-        strHeight = Math.Abs(strHeight)
-        Return strHeight
+        Return Math.Abs(StringSize.Height)
 
     End Function
 
     Private Function hTextwidth(ByVal s As String) As Object
-
-        Dim strwidth As Object
-
         StringSize = gr.MeasureString(s, currentFont)
-        strwidth = StringSize.Width
-
-        strwidth = Math.Abs(strwidth)
-        Return strwidth
+        Return Math.Abs(StringSize.Width)
 
     End Function
 
     Private Sub hforecolor(ByVal c As Long)
-        Dim hpen As System.Drawing.Pen
         Dim rgbCol As System.Drawing.Color
-        Dim oldStyle As Object
-
-        oldStyle = currentPen.DashStyle
 
         currentPen.Dispose()
-        currentPen = Nothing
         ' c is an OLE colour. Pen and brush both take it, so lines and text match.
         rgbCol = System.Drawing.ColorTranslator.FromOle(c)
 
@@ -265,23 +237,18 @@ exitThis:
         currentPen = New System.Drawing.Pen(System.Drawing.Color.Black)
 
         currentBrush.Dispose()
-        currentBrush = Drawing.Brushes.Black 'system.drawing.solidbrush
         currentBrush = New Drawing.SolidBrush(System.Drawing.Color.Black)
 
         currentPen.Color = rgbCol
         currentBrush.Color = rgbCol
 
-        Dim str As System.Drawing.Color
-
     End Sub
 
 
     Private Sub hDrawStyle(ByVal index)
-        Dim hpen As System.Drawing.Pen
-        Dim oldcolor, oldwidth As Object
+        Dim oldcolor As Object
 
         oldcolor = currentPen.Color
-        oldwidth = currentPen.Width
         currentPen.Dispose()
         currentPen = New System.Drawing.Pen(Color.Green)
         currentPen.Width = 1
@@ -300,7 +267,6 @@ exitThis:
     Private Sub hdrawwidth(ByVal iSize)
 
         Dim oldcolor As Object
-        Dim hpen As System.Drawing.Pen
 
         oldcolor = currentPen.Color
         currentPen.Dispose()

@@ -5,7 +5,7 @@ Partial Public Class graphout
         Dim i As Object
         Dim int_grph_chr As String
         Dim m, jj As Object
-        Dim xny, r2, blank, xylt, yqty, j, n As Object
+        Dim xny, r2, blank, yqty, j, n As Object
         Dim xname, yname As String
         Dim nrowao, xx1, yy1, temp, mrg, tana, swp, r1, x As Object
         Dim xcol As Integer = 1
@@ -19,7 +19,6 @@ Partial Public Class graphout
         Dim ls2(,) As Object
         Dim rowcnt As Integer
         Dim x1, y1 As Object
-        Dim x4 As String
         ' big_minmax starts at the opposite infinity so the first corner's Z always replaces it.
         If yrname(0) = "Maximize" Then
             minmaxtog = 1
@@ -386,12 +385,6 @@ skipcorner:
                 hCircle(xxxx(1), xxxx(2), xxmax / 30)
                 xxxx(1) = xxxx(1) / lPmult
                 xxxx(2) = xxxx(2) / lPmult
-                ' Measured with the plot's scaling removed: where the x and y scales differ widely,
-                ' measuring under it makes Mono's text engine fail for the rest of the run.
-                unscaleMe()
-                xylt = hTextHeight("A")
-                If minmaxtog = 2 Then xylt = -xylt
-                x4 = Format(xxxx(1), frmt_f5_2) & ", " & Format(xxxx(2), frmt_f5_2)
             End If
             'print the original equation constraints 
             hforecolor(solClranswer)

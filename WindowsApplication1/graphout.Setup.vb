@@ -210,7 +210,6 @@ Partial Public Class graphout
         ' While printing, the window's Graphics is neither recreated nor cleared.
         If Not grprintnow Then
             gr.Dispose()
-            gr = Nothing
             gr = Me.CreateGraphics
 
             graphBackground = System.Drawing.Color.Bisque
@@ -225,9 +224,6 @@ Partial Public Class graphout
         setTabs()
         hDrawStyle(0)
         graphScale = 1
-
-        currentPen.Color = Color.Black
-        currentBrush.Color = Color.Black
 
         currentPen.Color = graphForeGround
         currentBrush.Color = graphForeGround
@@ -410,8 +406,6 @@ gh:
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim bm As Bitmap = printBitmap
-        Dim _paperHeight As Integer
-        Dim _paperWidth As Integer
         Dim _bmHeight As Integer = bm.Height
         Dim _bmWidth As Integer = bm.Width
         Dim _marginTop As Integer
@@ -430,7 +424,7 @@ gh:
             End If
 
         End With
-        Dim myRectangle As New Rectangle(_marginLeft, _marginTop, Convert.ToInt32(_bmWidth), Convert.ToInt32(_bmHeight))
+        Dim myRectangle As New Rectangle(_marginLeft, _marginTop, _bmWidth, _bmHeight)
         e.Graphics.DrawImage(bm, myRectangle)
     End Sub
 

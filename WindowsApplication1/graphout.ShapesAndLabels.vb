@@ -4,8 +4,6 @@ Partial Public Class graphout
     Private Sub hbar(x1 As Single, y1 As Single, x2 As Single, y2 As Single, barcolor As Long, barfill As Boolean, fillStyle As Integer)
 
         If scaled = False Then scaleMe()
-        If grprintnow Then
-        End If
         Dim myRectangle As New Rectangle, linewidth As Object, pen1 As Pen
         ' gReScaleFactorx is read here, so scaling must be set up first. WAI bars use the full y
         ' factor as line width.
@@ -60,8 +58,6 @@ Partial Public Class graphout
         If scaled = False Then scaleMe()
         pen1 = New Pen(currentPen.Color, gReScaleFactorx)
 
-
-        If scaled = False Then scaleMe()
         Dim gx As Integer, gy As Integer, gradius As Integer
         gx = x
         gy = y
@@ -76,9 +72,9 @@ Partial Public Class graphout
     End Sub
 
     Private Sub LabelAxes(xlabeltype)
-        Dim tlen, yy, ksign, j, labinc, xloc, yloc
-        Dim ymax, ymin, xx, scale, values As Object, k, result As String
-        Dim praxis, iaxis, ia, xdiv, i, ibalance, ddiv, kyrx As Object, nrows2 As Integer
+        Dim tlen, yy, ksign, j, xloc, yloc
+        Dim ymax, xx, scale, values As Object, k, result As String
+        Dim iaxis, ia, i, ibalance, ddiv, kyrx As Object, nrows2 As Integer
         hforecolor(graph_forecolor)
         Dim labeltype = xlabeltype
         ' More than ten row names would crowd the axis, so name labels (type 2) fall back to
