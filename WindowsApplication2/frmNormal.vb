@@ -56,8 +56,7 @@ Public Class frmNormal
         ByVal dwRop As Integer) As Boolean
     Private Const SRCCOPY As Integer = &HCC0020
     Public Function rightx(ByVal myString As String, ByVal myLength As Integer)
-        Dim result As String = Microsoft.VisualBasic.Right(myString, myLength)
-        Return result
+        Return Microsoft.VisualBasic.Right(myString, myLength)
     End Function
 
     Function sqr(ByVal x As Single)
@@ -114,8 +113,6 @@ Public Class frmNormal
         ' about 0.857 pixels per unit.
         gScaleFactorx = MeWidth / (gxmax - gxmin)
         gScaleFactorY = Meheight / (gymin - gymax)
-        gScaleFactorx = MeWidth / (gxmax - gxmin)
-        gScaleFactorY = Meheight / (gymin - gymax)
         scaleMe()
         ' One device pixel expressed in world units. hline uses it as the pen width, so lines stay
         ' about one pixel wide after scaling.
@@ -124,13 +121,11 @@ Public Class frmNormal
     End Sub
     Private Function hTextHeight(ByVal s As String)
         StringSize = gr.MeasureString(s, currentFont)
-        Dim h As Object = StringSize.Height
-        hTextHeight = Math.Abs(h)
+        hTextHeight = Math.Abs(StringSize.Height)
     End Function
     Private Function hTextwidth(ByVal s As String)
         StringSize = gr.MeasureString(s, currentFont)
-        Dim w As Object = StringSize.Width
-        hTextwidth = Math.Abs(w)
+        hTextwidth = Math.Abs(StringSize.Width)
     End Function
 
     Sub hPrint(ByVal s As String)
@@ -150,13 +145,10 @@ Public Class frmNormal
     ''' </summary>
     Private Sub hforecolor(ByVal c As Long)
         Dim newColor As Drawing.Color
-        Dim tempDashStyle As Object = currentPen.DashStyle
         currentPen.Dispose()
-        currentPen = Nothing
         newColor = ColorTranslator.FromOle(c)
         currentPen = New Pen(Color.Black)
         currentBrush.Dispose()
-        currentBrush = Brushes.Black
         currentBrush = New SolidBrush(Color.Black)
         currentPen.Color = newColor
         currentBrush.Color = newColor
@@ -197,15 +189,9 @@ Public Class frmNormal
     End Sub
 
     Private Sub Command1(ByVal Index As Integer)
-        Dim newValue As String
-        Dim firstMarker As Object
-        Dim nRowt As Object
         Dim tvalue As Object
         Dim nRow As Object
         Dim column2 As Object
-        Dim contents As Object
-        Dim j As Object
-        Dim i As Object
         ' wizard_on starts as Nothing, which compares equal to False, so this branch runs until
         ' wizard_on is set to True.
         If wizard_on = False Then
@@ -322,7 +308,6 @@ Public Class frmNormal
         frame3d12.Visible = False
         frame3d13.Visible = False
         frame3d15.Visible = False
-        frame3d15.Visible = False
         Select Case window_number
             Case 1
                 command10.Text = "<- &Back"
@@ -403,9 +388,7 @@ Public Class frmNormal
         command14.Enabled = True
     End Sub
     Private Sub picture1height() Handles Me.Paint
-        Dim ht As Integer
         If Me.WindowState <> FormWindowState.Minimized Then
-            ht = Me.Height - instruction_panel.Top - instruction_panel.Height
             ' Redraw only while results are showing; in data entry command10 reads "&Compute", so
             ' nothing is drawn at load.
             If command10.Text = "&Compute" Then Exit Sub
@@ -414,9 +397,7 @@ Public Class frmNormal
     End Sub
 
     Public Function leftx(ByVal myString As String, ByVal myLength As Integer)
-        Dim result As String
-        result = Microsoft.VisualBasic.Left(myString, myLength)
-        Return result
+        Return Microsoft.VisualBasic.Left(myString, myLength)
     End Function
     Public Sub ssCreate(ByVal DGV As DataGridView, ByVal nRows As Integer, ByVal nCols As Integer)
         DGV.CancelEdit()
@@ -480,7 +461,7 @@ Public Class frmNormal
 
     End Sub
     Private Sub compute_answer()
-        Dim xl, xr, xre, xle, prob, pl, pr, nleft, nright, rv2, a
+        Dim xl, xr, prob, pl, pr, nleft, nright, rv2, a
         Dim i As Integer
 
         Label5.Text = "Computing"
@@ -499,8 +480,6 @@ Public Class frmNormal
         zr = 2.0E+30 'zend
         valuer = zr
 
-
-        xmean = Val(text10.Text)
 
         If spread0.Checked = True Then
 
@@ -622,7 +601,6 @@ Public Class frmNormal
         Else 'so compute1.checked = True
             pl = hScroll1.Value
             If tail1.Checked = True Then
-                prob = 1 - pl
                 prob = pl
                 i = 1
                 ' Linear search for the first table entry at or above prob; it relies on the table
@@ -632,16 +610,11 @@ Public Class frmNormal
                     i = i + 1
                 End While
 
-
-                rv2 = (i - 4000) / 1000
                 ' Fraction of the way between entries i - 1 and i. With 0.9499 and 0.9501 and prob
                 ' 0.95 it is 0.5, which adds 0.0005 to z. A probability of 0.95 ends near z =
                 ' 1.645.
                 nleft = (prob - NormalCumtab2(i - 1)) / (NormalCumtab2(i) - NormalCumtab2(i - 1))
                 rv2 = (i - 1 - 4000) / 1000 + (nleft * 0.001)
-
-                valuer = xmean - (sd * rv2)
-                zr = rv2
 
                 valuer = xmean + (sd * rv2)
                 zr = rv2
@@ -676,7 +649,6 @@ Public Class frmNormal
                     i = i + 1
                 End While
 
-                rv2 = (i + 4000) / 1000
                 rv2 = i / 1000
 
                 valuel = xmean + (sd * rv2)
@@ -684,12 +656,6 @@ Public Class frmNormal
 
                 zl = rv2
                 zr = -rv2
-                valuel = xmean + (sd * rv2)
-                valuer = xmean - (sd * rv2)
-
-                zl = rv2
-                zr = -rv2
-                zl = rv2
                 prob_left = probform(((1 - pl) / 2))
                 prob_right = prob_left
 
@@ -703,14 +669,13 @@ Public Class frmNormal
 
     End Sub
     Private Sub normalgraph()
-        Dim bump, xwidth, ywidth, ht
+        Dim bump
         PanelParameters.Visible = False
         nTable32.Visible = False
         ' A new Graphics starts with no transform, so scaled has to be False here or scaleMe would
         ' skip applying it. Every earlier run of this method ends with hPrint, which leaves scaled
         ' False.
         gr.Dispose()
-        gr = Nothing
         gr = Me.CreateGraphics()
         gr.Clear(Drawing.Color.Bisque)
 
@@ -730,12 +695,9 @@ Public Class frmNormal
             bump = 5
         End If
 
-        xwidth = hTextwidth("A")
-
         Dim txth As Object
         Dim TXTW As Object
         Dim S As String
-        Dim Y As String
         Dim fstep As Integer
         ' Each step draws a slanted line from the baseline up to the curve height one step on, and
         ' the close-packed lines fill the area under the curve from z = -3 to 3. Points beyond the
@@ -751,7 +713,6 @@ Public Class frmNormal
                 End If
                 ' The highest index used is 4000 + 2990 + 5 = 6995, within the table.
                 hline(fstep / 10, 0, (fstep + bump) / 10, 100 * NormalHgt2(4000 + fstep + bump))
-            Else
             End If
 
         Next 'fstep
@@ -867,8 +828,6 @@ Public Class frmNormal
             unscaleMe()
         End If
 
-        currentPoint.X = ((value - gxmin) * gScaleFactorx)
-
         currentPoint.X = (MeWidth * (value - gxmin)) / (gxmax - gxmin)
     End Sub
 
@@ -878,7 +837,6 @@ Public Class frmNormal
     ''' </summary>
     Private Sub hDrawStyle(ByVal index)
         Dim cColor As Object = currentPen.Color
-        Dim cWidth As Object = currentPen.Width
         currentPen.Dispose()
         currentPen = New Pen(Color.Green)
         currentPen.Width = 1
@@ -1092,7 +1050,7 @@ Public Class frmNormal
                 y = 0
             End If
         End With
-        Dim rect As New Rectangle(x, y, Convert.ToInt32(iWidth), Convert.ToInt32(iHeight))
+        Dim rect As New Rectangle(x, y, iWidth, iHeight)
         e.Graphics.DrawImage(bmp, rect)
     End Sub
 
