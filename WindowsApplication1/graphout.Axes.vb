@@ -3,62 +3,61 @@ Partial Public Class graphout
 
     Private Sub print_on_axis(ByVal paxis_type As Integer, ByVal x As Single, ByVal Y As Single, ByVal mystr As String)
         Dim find_fit As Object
-        Dim wd As Object, tHeight As Object, currentFontsize As Object, k As Object
+        Dim textHeight As Object, textWidth As Object, currentFontsize As Object, k As Object
         Dim mySize As Object
         Dim fontMult As Object
-        Dim findSize As Single
+        Dim zoomF As Single
         ' The transform is reset first, so text is measured and placed in untransformed units
         ' rather than model units.
         unscaleMe()
-        ' wd holds the text height and tHeight the width; every case below relies on that pairing.
-        wd = hTextHeight(mystr)
-        tHeight = hTextwidth(mystr)
+        textHeight = hTextHeight(mystr)
+        textWidth = hTextwidth(mystr)
         Select Case paxis_type
 
             Case 0
                 If x = 0 Then 'y axis
                     hCurrentY(Y)
-                    currentPoint.Y -= wd / 2
+                    currentPoint.Y -= textHeight / 2
                     ' A label at the top of the axis drops the half-height shift so it does not
                     ' rise above the top edge.
                     If Y = gymax Then hCurrentY(Y)
                     hCurrentX(0)
-                    currentPoint.X -= tHeight
+                    currentPoint.X -= textWidth
                     hPrint(mystr)
                 ElseIf x > 0 And Y = 0 Then 'x Axis
                     hCurrentX(x)
-                    currentPoint.X -= tHeight / 2
+                    currentPoint.X -= textWidth / 2
                     previous = currentPoint.X
                     If gymin <= 0 Then hCurrentY(0) Else hCurrentY(gymin)
                     If yext = "FOR" And submodel = 1 And method = 6 Then
-                        hCurrentX(xxmin - tHeight)
+                        hCurrentX(xxmin - textWidth)
                         ' This model type only labels values inside xxmin..xxmax, one text height
                         ' below yymin.
-                        If x >= xxmin And x <= xxmax Then hCurrentX(x) : currentPoint.X -= tHeight : hCurrentY(yymin) : currentPoint.Y -= wd : hPrint(mystr)
+                        If x >= xxmin And x <= xxmax Then hCurrentX(x) : currentPoint.X -= textWidth : hCurrentY(yymin) : currentPoint.Y -= textHeight : hPrint(mystr)
                     Else
                         hPrint(mystr)
                     End If
                     Exit Sub
                 ElseIf x > 0 And Y = 999 Then 'x Axis
-                    hCurrentX(x - tHeight / 2)
-                    hCurrentY(-wd)
+                    hCurrentX(x - textWidth / 2)
+                    hCurrentY(-textHeight)
                     hPrint(mystr)
                     Exit Sub
                 ElseIf x = gxmax Then
-                    hCurrentY(Y + wd / 2)
+                    hCurrentY(Y + textHeight / 2)
                     If Y = gymax Then hCurrentY(Y)
-                    hCurrentX(gxmax - tHeight)
+                    hCurrentX(gxmax - textWidth)
                     hPrint(mystr)
                     Exit Sub
                 ElseIf Y = gymax Then
                     hCurrentY(Y)
-                    currentPoint.Y -= wd / 2
+                    currentPoint.Y -= textHeight / 2
                     hCurrentX(x)
                     hPrint(mystr)
                     Exit Sub
                 Else
                     hCurrentY(Y)
-                    currentPoint.Y -= wd / 2
+                    currentPoint.Y -= textHeight / 2
                     hCurrentX(x)
                     hPrint(mystr)
                 End If
@@ -66,29 +65,29 @@ Partial Public Class graphout
                 currentFontsize = hFontSize()
                 fontMult = 1.5
                 hFontSizeSET(currentFontsize * fontMult)
-                tHeight = hTextwidth(mystr)
+                textWidth = hTextwidth(mystr)
                 ' Shrinks the title by 10% per pass (1.5, 1.35, 1.215 ...) until it fits in 90% of
                 ' the plot width in pixels. The loop exits once the measured width stops changing,
                 ' so a font that cannot shrink further cannot loop forever.
-                Do While tHeight > 0.9 * (gxmax - gxmin) / gReScaleFactorx
+                Do While textWidth > 0.9 * (gxmax - gxmin) / gReScaleFactorx
                     fontMult = fontMult * 0.9
                     hFontSizeSET(fontMult * currentFontsize)
-                    tHeight = hTextwidth(mystr)
-                    If find_fit = tHeight Then Exit Do
-                    find_fit = tHeight
+                    textWidth = hTextwidth(mystr)
+                    If find_fit = textWidth Then Exit Do
+                    find_fit = textWidth
                 Loop
 
                 hforecolor(graph_forecolor)
                 hFontSizeSET(currentFontsize * fontMult)
-                tHeight = hTextwidth(mystr)
+                textWidth = hTextwidth(mystr)
                 ' Text wider than the plot starts at the left edge instead of being centred.
-                If tHeight > (gxmax - gxmin) / gReScaleFactorx Then
+                If textWidth > (gxmax - gxmin) / gReScaleFactorx Then
                     hCurrentX(gxmin)
                 ElseIf grprintnow Then
-                    currentPoint.X = gxmin + (gxmax - gxmin) / 2 - tHeight / 2
+                    currentPoint.X = gxmin + (gxmax - gxmin) / 2 - textWidth / 2
 
                 Else
-                    currentPoint.X = MeWidth / 2 - tHeight / 2
+                    currentPoint.X = MeWidth / 2 - textWidth / 2
                 End If
 
                 ' Horizontal position follows the zoom percent, e.g. 300 at zoom 50 becomes 150.
@@ -104,24 +103,24 @@ Partial Public Class graphout
                 hPrint(mystr)
                 fontMult = 1.25
                 hFontSizeSET(currentFontsize * 1.25)
-                tHeight = hTextwidth(grSubtitle)
+                textWidth = hTextwidth(grSubtitle)
                 mySize = hTextHeight(grSubtitle)
 
-                Do While tHeight > 0.9 * (gxmax - gxmin) / gReScaleFactorx
+                Do While textWidth > 0.9 * (gxmax - gxmin) / gReScaleFactorx
                     fontMult = fontMult * 0.9
                     hFontSizeSET(fontMult * currentFontsize)
-                    tHeight = hTextwidth(grSubtitle)
-                    If find_fit = tHeight Then Exit Do
-                    find_fit = tHeight
+                    textWidth = hTextwidth(grSubtitle)
+                    If find_fit = textWidth Then Exit Do
+                    find_fit = textWidth
                 Loop
-                wd = hTextHeight(grSubtitle)
-                If tHeight > (gxmax - gxmin) / gReScaleFactorx Then
+                textHeight = hTextHeight(grSubtitle)
+                If textWidth > (gxmax - gxmin) / gReScaleFactorx Then
                     hCurrentX(gxmin)
                 ElseIf grprintnow Then
-                    currentPoint.X = gxmin + (gxmax - gxmin) / 2 - tHeight / 2
+                    currentPoint.X = gxmin + (gxmax - gxmin) / 2 - textWidth / 2
 
                 Else
-                    currentPoint.X = MeWidth / 2 - tHeight / 2
+                    currentPoint.X = MeWidth / 2 - textWidth / 2
                 End If
 
                 currentPoint.X = currentPoint.X * Convert.ToSingle(grZoom.Value) / 100
@@ -135,10 +134,10 @@ Partial Public Class graphout
                 hFontSizeSET(currentFontsize * 1.2)
                 StringSize = gr.MeasureString(mystr, currentFont)
 
-                findSize = Convert.ToSingle(grZoom.Value / 100)
+                zoomF = Convert.ToSingle(grZoom.Value / 100)
                 ' Puts the y label left of the plot's left edge by its own width, and below the
                 ' lowest data value by two text heights.
-                Dim myloc As New PointF((-StringSize.Width - gxmin / gReScaleFactorx), (-2 * wd - ((yymin - gymin) / gReScalefactorY) / findSize))
+                Dim myloc As New PointF((-StringSize.Width - gxmin / gReScaleFactorx), (-2 * textHeight - ((yymin - gymin) / gReScalefactorY) / zoomF))
                 gr.DrawString(mystr, currentFont, currentBrush, myloc)
 
                 hFontSizeSET(currentFontsize)
@@ -148,17 +147,17 @@ Partial Public Class graphout
                 ' k is the midpoint of the x range: 2..10 gives 6.
                 k = (xxmax + xxmin) / 2
                 hCurrentX(k)
-                currentPoint.X -= tHeight / 2
+                currentPoint.X -= textWidth / 2
                 hCurrentY(Y)
-                currentPoint.Y += wd
+                currentPoint.Y += textHeight
                 If Y = gymax Then hCurrentY(Y)
                 hPrint(mystr)
                 hFontSizeSET(currentFontsize)
             Case 4
-                wd = hTextHeight(mystr)
-                tHeight = hTextwidth(mystr)
+                textHeight = hTextHeight(mystr)
+                textWidth = hTextwidth(mystr)
                 hCurrentY(Y * Convert.ToSingle(grZoom.Value) / 100)
-                currentPoint.Y -= wd
+                currentPoint.Y -= textHeight
                 If Y = gymax Then hCurrentY(Y)
                 hCurrentX(xxmax + 0.02 * (gxmax - gxmin))
                 hPrint(mystr)
@@ -380,7 +379,7 @@ L0:
 
     End Sub
 
-    Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub graphout_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Only a paint that follows setting startPaint does anything; iWasHere alternates, so
         ' graphsetup runs on every other such paint.
         If Not startPaint Then Exit Sub

@@ -8,7 +8,7 @@ Partial Public Class graphout
 
     Public Const frmt_int As String = "####,0"
 
-    Private d As Object
+    Private highlightedRow As Object
 
     Function hFrmt(ByVal xx As Single) As String
         ' Errors are swallowed here and execution carries on with the next statement.

@@ -184,37 +184,37 @@ Partial Public Class graphout
 nextm:
                 Next m
             Next i
-            ' After this loop xcmax,ycmax is the point with the smallest x (ties: smallest y) and
-            ' xcmin,ycmin the one with the largest x (ties: largest y). These two points split the
+            ' After this loop xcmin,ycmin is the point with the smallest x (ties: smallest y) and
+            ' xcmax,ycmax the one with the largest x (ties: largest y). These two points split the
             ' corners into an upper and a lower chain.
-            xcmax = INFINITY : xcmin = 0 : ycmax = INFINITY : ycmin = 0
+            xcmin = INFINITY : xcmax = 0 : ycmin = INFINITY : ycmax = 0
             'Order the corner points...
             For i = 1 To numFeasible
-                If cornersXY(i, 1) < xcmax Then
-                    xcmax = cornersXY(i, 1) : ycmax = cornersXY(i, 2)
-                ElseIf cornersXY(i, 1) = xcmax Then
-                    If cornersXY(i, 2) < ycmax Then
-                        xcmax = cornersXY(i, 1) : ycmax = cornersXY(i, 2)
-                    End If
-                End If
-                If cornersXY(i, 1) > xcmin Then
+                If cornersXY(i, 1) < xcmin Then
                     xcmin = cornersXY(i, 1) : ycmin = cornersXY(i, 2)
                 ElseIf cornersXY(i, 1) = xcmin Then
-                    If cornersXY(i, 2) > ycmin Then
+                    If cornersXY(i, 2) < ycmin Then
                         xcmin = cornersXY(i, 1) : ycmin = cornersXY(i, 2)
+                    End If
+                End If
+                If cornersXY(i, 1) > xcmax Then
+                    xcmax = cornersXY(i, 1) : ycmax = cornersXY(i, 2)
+                ElseIf cornersXY(i, 1) = xcmax Then
+                    If cornersXY(i, 2) > ycmax Then
+                        xcmax = cornersXY(i, 1) : ycmax = cornersXY(i, 2)
                     End If
                 End If
             Next i
             ' Slope of the dividing line. A vertical split (equal x) falls back to a horizontal
             ' line.
-            If xcmin - xcmax <> 0 Then tana = (ycmin - ycmax) / (xcmin - xcmax) Else tana = 0
+            If xcmax - xcmin <> 0 Then tana = (ycmax - ycmin) / (xcmax - xcmin) Else tana = 0
             ReDim ls(numFeasible, 2)
             ReDim ls2(numFeasible, 2)
             xx1 = 0 : yy1 = 0
             For i = 1 To numFeasible
                 x = cornersXY(i, 1)
                 y = cornersXY(i, 2)
-                yyl = ycmax + tana * (x - xcmax) 'line connecting point 1 at(xcmax,ycmax) w/ point 2 at (xcmin,ycmin)
+                yyl = ycmin + tana * (x - xcmin) 'line connecting point 1 at(xcmin,ycmin) w/ point 2 at (xcmax,ycmax)
                 ' Points on the dividing line go to the upper chain, so both split points appear
                 ' exactly once.
                 If y >= yyl Then

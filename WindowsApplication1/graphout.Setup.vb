@@ -273,8 +273,8 @@ gh:
     End Sub
 
     ''' <summary>
-    ''' Only one item is highlighted at a time. d holds the row drawn last (0 when none), and it is
-    ''' redrawn in the normal answer colour before the new one is drawn in red.
+    ''' Only one item is highlighted at a time. highlightedRow holds the row drawn last (0 when
+    ''' none), and it is redrawn in the normal answer colour before the new one is drawn in red.
     ''' </summary>
     Private Sub option3d10_Click(sender As Object, e As EventArgs) Handles option3d12.Click, option3d11.Click, option3d10.Click, option3d13.Click, option3d14.Click, option3d15.Click, option3d16.Click, option3d17.Click, option3d18.Click, option3d19.Click, option3d110.Click
         ' goal constraint selected
@@ -282,40 +282,40 @@ gh:
         ' lpDrawIsoprofit works in plot units, so xxxx is scaled here and restored at the end.
         xxxx(1) = xxxx(1) * lPmult
         xxxx(2) = xxxx(2) * lPmult
-        If d > 0 Then
+        If highlightedRow > 0 Then
             hforecolor(solClranswer)
             hDrawStyle(0)
             hforecolor(solClranswer)
             ' nrows + 1 stands for the objective, because 0 is already taken to mean nothing is
             ' highlighted.
-            If d = nrows + 1 Then
+            If highlightedRow = nrows + 1 Then
                 hDrawStyle(2)
                 hforecolor(solClranswer2)
                 lpDrawIsoprofit()
             Else
-                lpDrawconstraint(d)
-                lplabelconstraint(d)
+                lpDrawconstraint(highlightedRow)
+                lplabelconstraint(highlightedRow)
             End If
         End If
         hforecolor(RED)
-        d = 0
+        highlightedRow = 0
 
         ' Tag 0 is the objective and maps to nrows + 1. The "none" option's tag, nrows + 1, maps
         ' to 0, so choosing "none" only clears the previous highlight.
-        nc = sender.tag
-        If sender.Tag = 0 Then nc = nrows + 1
-        If sender.Tag = nrows + 1 Then nc = 0
+        chosenRow = sender.tag
+        If sender.Tag = 0 Then chosenRow = nrows + 1
+        If sender.Tag = nrows + 1 Then chosenRow = 0
 
 
-        If nc > 0 Then
+        If chosenRow > 0 Then
             hDrawStyle(0)
-            If nc = nrows + 1 Then
+            If chosenRow = nrows + 1 Then
                 lpDrawIsoprofit()
             Else
-                lpDrawconstraint(nc)
-                lplabelconstraint(nc)
+                lpDrawconstraint(chosenRow)
+                lplabelconstraint(chosenRow)
             End If
-            d = nc
+            highlightedRow = chosenRow
         End If
         xxxx(1) = xxxx(1) / lPmult
         xxxx(2) = xxxx(2) / lPmult
@@ -353,7 +353,7 @@ gh:
             End If
         End If
     End Sub
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DoubleClick, SaveAsBMP.Click
+    Private Sub SaveAsBMP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DoubleClick, SaveAsBMP.Click
         Dim bmp As Bitmap = GetFormImage()
         SaveFileDialog1.Filter = "bmp|*.bmp"
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then

@@ -52,7 +52,7 @@ Partial Public Class graphout
 
     Dim grNum As Integer
     Dim sol_unbounded As Integer   ' Holds flag for unbounded LP
-    Dim nc As Integer
+    Dim chosenRow As Integer
 
     Dim iStartEdit As Boolean
 

@@ -387,7 +387,7 @@ Public Class frmNormal
 
         command14.Enabled = True
     End Sub
-    Private Sub picture1height() Handles Me.Paint
+    Private Sub frmNormal_Paint() Handles Me.Paint
         If Me.WindowState <> FormWindowState.Minimized Then
             ' Redraw only while results are showing; in data entry command10 reads "&Compute", so
             ' nothing is drawn at load.
@@ -883,7 +883,7 @@ Public Class frmNormal
 
 
         startload = -1
-        Call picture1height()
+        Call frmNormal_Paint()
         Me.Top = (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2
         Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
         If command13.Text = "&Table" Then
@@ -975,7 +975,7 @@ Public Class frmNormal
         frame3d15.Text = "Probability between the tails"
     End Sub
 
-    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles SaveAsBMP.Click
+    Private Sub SaveAsBMP_Click(sender As Object, e As EventArgs) Handles SaveAsBMP.Click
         ' The image is captured before the dialog opens, so the dialog is not in the picture.
         Dim formImage As Bitmap = Me.GetFormImage
         Me.SaveFileDialog1.Filter = "bmp|*.bmp"
@@ -1013,13 +1013,13 @@ Public Class frmNormal
         Return formBitmap
     End Function
 
-    Private Sub CopyImageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyTSM.Click
+    Private Sub CopyTSM_Click(sender As Object, e As EventArgs) Handles CopyTSM.Click
         Dim b As Bitmap
         b = Me.GetFormImage
         Windows.Forms.Clipboard.SetDataObject(b)
     End Sub
 
-    Private Sub PrintImageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintTSM.Click
+    Private Sub PrintTSM_Click(sender As Object, e As EventArgs) Handles PrintTSM.Click
         ' The form is captured before the preview opens and covers it.
         printBitmap = Me.GetFormImage()
         Dim PrePrev As New PrintPreviewDialog 'use a preview dialog
@@ -1083,7 +1083,7 @@ Public Class frmNormal
         frame3d15.Visible = False
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button10.Click, Button01.Click, Button05.Click, Button90.Click, Button95.Click, Button99.Click
+    Private Sub Button01_Click(sender As Object, e As EventArgs) Handles Button10.Click, Button01.Click, Button05.Click, Button90.Click, Button95.Click, Button99.Click
         ' The last two characters of the name over 100 give the value, so Button95 gives 0.95. The
         ' names must end in two digits, and the value must stay within hScroll1's 0 to 1 or
         ' NumericUpDown throws.
