@@ -1,5 +1,4 @@
 Partial Public Class graphout
-    Inherits System.Windows.Forms.Form
 
     Private Sub print_on_axis(ByVal paxis_type As Integer, ByVal x As Single, ByVal Y As Single, ByVal mystr As String)
         Dim find_fit As Object

@@ -4,7 +4,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Math
 
 Partial Public Class graphout
-    Inherits Form
 
     Public Const frmt_int As String = "####,0"
 

@@ -1,6 +1,5 @@
 Imports System.Drawing.Printing
 Partial Public Class graphout
-    Inherits Form
     Private jalmetec() As pointapiREAL
 
     ''' <summary>

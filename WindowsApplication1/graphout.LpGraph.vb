@@ -1,5 +1,4 @@
 Partial Public Class graphout
-    Inherits Form
 
     Public Sub aaa_lpgraph()
         Dim i As Object

@@ -6,7 +6,6 @@ Imports System.IO.File
 
 
 Partial Public Class graphout
-    Inherits System.Windows.Forms.Form
 
     Public Structure constraintpoints
         Public i_con_type As Integer

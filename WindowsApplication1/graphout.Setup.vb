@@ -1,6 +1,5 @@
 Imports System.Drawing.Imaging
 Partial Public Class graphout
-    Inherits System.Windows.Forms.Form
 
     ' Extra stuff for 3d in !
 

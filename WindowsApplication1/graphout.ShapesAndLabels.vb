@@ -1,5 +1,4 @@
 Partial Public Class graphout
-    Inherits System.Windows.Forms.Form
 
     Private Sub hbar(x1 As Single, y1 As Single, x2 As Single, y2 As Single, barcolor As Long, barfill As Boolean, fillStyle As Integer)
 
