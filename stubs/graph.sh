@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Stand-in for the host program that starts part 1: it exports a model to the fixed file that
+# Stand-in for the host program that starts the grapher: it exports a model to the fixed file that
 # graphout's ioRead reads (taken from graphout.ModelFile.vb; under Mono that whole Windows path is
 # one file name in the current directory), then starts the grapher.
 # Usage: bash stubs/graph.sh [model.lin]   (default: stubs/example.lin)
