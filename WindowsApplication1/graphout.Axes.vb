@@ -270,7 +270,6 @@ Partial Public Class graphout
         ' widths.
         gReScaleFactorx = 1 / gScaleFactorx
         gReScalefactorY = 1 / gScaleFactorY
-        Exit Sub
     End Sub
 
     Private Sub scaleMe()
@@ -324,13 +323,6 @@ Partial Public Class graphout
         If gTab.Visible Then
             MeHeight = Me.Height - gTab.Height
         End If
-
-        On Error GoTo L0
-
-        Exit Sub
-
-L0:
-
     End Sub
 
     Private Sub addGraphtomenu(ByVal menuitem As String, ByVal graphNumber As Integer)
