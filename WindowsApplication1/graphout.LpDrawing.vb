@@ -161,34 +161,37 @@ exitThis:
     Public Sub lpDrawIsoprofit()
         Dim grad As Single
         Dim x2, y2 As Single
+        ' xxxx holds the optimum in problem units; lPmult turns it into plot units, as xxmax and
+        ' yymax are.
+        Dim x1 As Single = xxxx(1) * lPmult, y1 As Single = xxxx(2) * lPmult
 
         hDrawStyle(2)
         ' A zero coefficient would make the slope zero or infinite, so no line is drawn.
         If a(0, 2) <> 0 And a(0, 1) <> 0 Then
 
-            ' The line passes through the optimum xxxx. For 3x + 2y with optimum (2,4), grad is
+            ' The line passes through the optimum (x1,y1). For 3x + 2y with optimum (2,4), grad is
             ' -1.5, and the line crosses the y-axis at 7 and the x-axis at about 4.67.
             grad = (-a(0, 1)) / a(0, 2)
             x2 = 0
-            y2 = xxxx(2) - grad * (xxxx(1)) 'New iso profit line
+            y2 = y1 - grad * (x1) 'New iso profit line
             If y2 > yymax Then
                 y2 = yymax
-                x2 = xxxx(1) + (y2 - xxxx(2)) / grad
+                x2 = x1 + (y2 - y1) / grad
             End If
-            hline(xxxx(1), xxxx(2), x2, y2)
+            hline(x1, y1, x2, y2)
 
             ' Slot nrows+1 of corner holds the iso-profit endpoints, so corner needs one slot past
             ' the constraints.
             corner(nrows + 1).y1 = y2
             corner(nrows + 1).x1 = 0
 
-            x2 = xxxx(1) - xxxx(2) / grad
+            x2 = x1 - y1 / grad
             y2 = 0
             If x2 > xxmax Then
                 x2 = xxmax
-                y2 = xxxx(2) + grad * (xxmax - xxxx(1))
+                y2 = y1 + grad * (xxmax - x1)
             End If
-            hline(xxxx(1), xxxx(2), x2, y2)
+            hline(x1, y1, x2, y2)
 
             corner(nrows + 1).x2 = x2
             corner(nrows + 1).y2 = y2

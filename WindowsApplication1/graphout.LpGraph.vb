@@ -346,13 +346,7 @@ skipcorner:
         hforecolor(solClranswer2)
         If yext = "LIN" Or yext = "MIX" Or yext = "INT" Then 'plot isoprofit cost mimimization line passing through (xxxx(1),xxxx(2))
             If (Not (sol_unbounded) And Not (sol_notfeasible)) Then
-                ' xxxx holds the solution in problem units. It is scaled only for drawing and must
-                ' be restored afterwards.
-                xxxx(1) = xxxx(1) * lPmult
-                xxxx(2) = xxxx(2) * lPmult
                 lpDrawIsoprofit()
-                xxxx(1) = xxxx(1) / lPmult
-                xxxx(2) = xxxx(2) / lPmult
             End If
             hDrawStyle(0)
         End If

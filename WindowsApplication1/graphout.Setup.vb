@@ -278,9 +278,6 @@ gh:
     Private Sub option3d10_Click(sender As Object, e As EventArgs) Handles option3d12.Click, option3d11.Click, option3d10.Click, option3d13.Click, option3d14.Click, option3d15.Click, option3d16.Click, option3d17.Click, option3d18.Click, option3d19.Click, option3d110.Click
         ' goal constraint selected
         ' see which constraint selected for goal programming extra frame visibles
-        ' lpDrawIsoprofit works in plot units, so xxxx is scaled here and restored at the end.
-        xxxx(1) = xxxx(1) * lPmult
-        xxxx(2) = xxxx(2) * lPmult
         If highlightedRow > 0 Then
             hforecolor(solClranswer)
             hDrawStyle(0)
@@ -316,8 +313,6 @@ gh:
             End If
             highlightedRow = chosenRow
         End If
-        xxxx(1) = xxxx(1) / lPmult
-        xxxx(2) = xxxx(2) / lPmult
     End Sub
 
     ''' <summary>
