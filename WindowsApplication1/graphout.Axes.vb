@@ -305,12 +305,6 @@ Partial Public Class graphout
         newPen = New Drawing.Pen(currentPen.Color, myvar / 10)
         newPen.DashStyle = currentPen.DashStyle
         If Not scaled Then scaleMe()
-        If yext = "LEA" Then 'line end altered
-            gr.DrawLine(newPen, x1, y1, x2, y2)
-            newPen.Dispose()
-            Exit Sub
-        End If
-
         gr.DrawLine(newPen, x1, y1, x2, y2)
         newPen.Dispose()
 
